@@ -13,7 +13,8 @@ Module modPublic
 	Public dv As DataView
 
 	Public Sub Main()
-
+		Application.EnableVisualStyles()
+		Application.Run(frmMain)
 	End Sub
 
 End Module
