@@ -30,4 +30,45 @@ Friend Module TestFiles
         Return WheelTag.My.MySettings.Default
     End Function
 
+    ''' <summary>
+    ''' The program's main window, its default instance as frmCDDB finds it, shown and reading
+    ''' sFolder.
+    ''' </summary>
+    Friend Function MainReading(ByVal sFolder As String) As frmMain
+        Dim frm As frmMain = WheelTag.My.MyProject.Forms.frmMain
+        frm.Show()
+        frm.chkSubfolders.Checked = False
+        wt.SearchPath = sFolder
+        frm.ReadFolder()
+        Return frm
+    End Function
+
+    ''' <summary>
+    ''' Clicks button, which shows a dialog of type T; once it is open, act runs on it, and the
+    ''' dialog is closed if act left it open. What act throws is thrown here, as is a dialog that
+    ''' never opened.
+    ''' </summary>
+    Friend Sub ClickAndHandle(Of T As Form)(ByVal button As Button, ByVal act As Action(Of T))
+        Dim failure As New Exception("No " & GetType(T).Name & " was shown")
+        Dim timer As New Timer With {.Interval = 50}
+        AddHandler timer.Tick,
+            Sub()
+                Dim frm As T = Application.OpenForms.OfType(Of T)().FirstOrDefault
+                If frm Is Nothing Then Exit Sub
+                timer.Stop()
+                Try
+                    failure = Nothing
+                    act(frm)
+                Catch ex As Exception
+                    failure = ex
+                Finally
+                    If frm.Visible Then frm.Close()
+                End Try
+            End Sub
+        timer.Start()
+        button.PerformClick()
+        timer.Dispose()
+        If failure IsNot Nothing Then Throw failure
+    End Sub
+
 End Module
