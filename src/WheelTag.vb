@@ -616,8 +616,8 @@ Public Class WheelTag
                 End If
 
                 If My.Settings.TagClean_DoStripChars Then
-                    'Loop through each character in the "chars to replace with space" setting
-                    For Each sChar2 In My.Settings.TagClean_CharsToReplace
+                    'Loop through each character in the "chars to strip" setting
+                    For Each sChar2 In My.Settings.TagClean_CharsToStrip
                         'Replace each character with nothing
                         .Artist = .Artist.Replace(sChar2, "")
                         .Title = .Title.Replace(sChar2, "")
