@@ -26,8 +26,12 @@ Friend Module TestFiles
     ''' turns on applies.
     ''' </summary>
     Friend Function DefaultSettings() As WheelTag.My.MySettings
-        WheelTag.My.MySettings.Default.Reset()
-        Return WheelTag.My.MySettings.Default
+        Dim settings As WheelTag.My.MySettings = WheelTag.My.MySettings.Default
+        ' Set one by one, since Mono's Reset leaves the values that an earlier run saved.
+        For Each setting As Configuration.SettingsProperty In settings.Properties
+            settings(setting.Name) = Convert.ChangeType(setting.DefaultValue, setting.PropertyType)
+        Next
+        Return settings
     End Function
 
     ''' <summary>
