@@ -45,8 +45,8 @@ Public Class frmLyrics
     End Sub
 
     Private Sub grdSync_CellBeginEdit(ByVal sender As Object, _
-                                      ByVal e As System.Windows.Forms.DataGridViewCellCancelEventArgs) _
-                                      Handles grdSync.CellBeginEdit
+                                      ByVal e As System.Windows.Forms.DataGridViewEditingControlShowingEventArgs) _
+                                      Handles grdSync.EditingControlShowing
 
         ' assign the textbox of the editing cell to the private txtbox
         ' thus giving it access to the previously entered value

@@ -106,6 +106,31 @@ Public Class FormTests
     End Sub
 
     <Fact>
+    Public Sub LyricsTimeStampCellsRefuseLettersAndLyricCellsTakeThem()
+        Dim sFolder As String = NewFolder()
+        NewMp3("song.mp3", sFolder)
+        Dim frm As frmMain = MainReading(sFolder)
+        frm.grdTag.Rows(0).Selected = True
+
+        ClickAndHandle(Of frmLyrics)(frm.cmdLyrics,
+            Sub(lyrics)
+                ' Whether the cell's editing box refuses the key, as a key pressed in it would be.
+                Dim Refused = Function(iColumn As Integer, ch As Char) As Boolean
+                                  lyrics.grdSync.CurrentCell = lyrics.grdSync.Item(iColumn, 0)
+                                  lyrics.grdSync.BeginEdit(True)
+                                  Dim e As New KeyPressEventArgs(ch)
+                                  GetType(Control).GetMethod("OnKeyPress", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(lyrics.grdSync.EditingControl, {e})
+                                  lyrics.grdSync.EndEdit()
+                                  Return e.Handled
+                              End Function
+                lyrics.tabs.SelectedIndex = 1
+                Assert.True(Refused(0, "x"c))
+                Assert.False(Refused(0, "1"c))
+                Assert.False(Refused(1, "x"c))
+            End Sub)
+    End Sub
+
+    <Fact>
     Public Sub SettingsSavesWhatALaterSettingsDialogLoads()
         Dim frm As frmMain = MainReading(NewFolder())
 
