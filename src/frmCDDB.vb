@@ -139,6 +139,7 @@ Public Class frmCDDB
             If i <= frmMain.grdTag.Rows.Count - 1 Then
                 FreeDBTag = New Tag
                 With FreeDBTag
+                    .LyricsS = Nothing
                     ' Blank cells leave that tag field at its default.
                     If grdCDDB.Item("Artist", i).Value.ToString.Trim.Length > 0 Then
                         .Artist = grdCDDB.Item("Artist", i).Value.ToString.Trim

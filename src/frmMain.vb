@@ -86,6 +86,7 @@ Public Class frmMain
                     .Comments = row.Cells("Comments").Value.ToString
                     .TrackNum = wt.GetNullableByte(row.Cells("Track").Value.ToString)
                     .Year = wt.GetNullableShort(row.Cells("Year").Value.ToString)
+                    .LyricsS = Nothing
                 End With
                 wt.WriteTag(FileOf(row), myTag)
             Catch ex As Exception

@@ -30,7 +30,9 @@ Public Class FormTests
     Public Sub SaveWritesEditedCellsAndAClearedYearLeavesTheFilesYear()
         Dim sFolder As String = NewFolder()
         Dim sFile As String = NewMp3("song.mp3", sFolder)
-        wt.WriteTag(sFile, New Tag With {.Artist = "Old", .Year = 1999})
+        Dim old As New Tag With {.Artist = "Old", .Year = 1999}
+        old.LyricsS.Add("500|synced")
+        wt.WriteTag(sFile, old)
         Dim frm As frmMain = MainReading(sFolder)
 
         frm.grdTag.Item("Artist", 0).Value = "New"
@@ -43,6 +45,7 @@ Public Class FormTests
         Assert.Equal(7S, t.TrackNum.Value)
         Assert.Equal(1999S, t.Year.Value)
         Assert.Equal({"1999"}, Cells(frm, "Year"))
+        Assert.Equal({"500|synced"}, wt.ReadV2Tag(sFile).LyricsS.ToArray)
     End Sub
 
     <Fact>
@@ -157,7 +160,9 @@ Public Class FormTests
     <Fact>
     Public Sub AutoTagWritesTheFoundTracksToTheFilesInTheMainGrid()
         Dim sFolder As String = NewFolder()
-        NewMp3("x.mp3", sFolder)
+        Dim synced As New Tag
+        synced.LyricsS.Add("500|synced")
+        wt.WriteTag(NewMp3("x.mp3", sFolder), synced)
         Dim frm As frmMain = MainReading(sFolder)
 
         ClickAndHandle(Of frmCDDB)(frm.cmdAutoTag,
@@ -174,6 +179,7 @@ Public Class FormTests
         Assert.Equal(2001S, t.Year.Value)
         Assert.Equal({"03"}, Cells(frm, "Track"))
         Assert.Equal({"Jazz"}, Cells(frm, "Genre"))
+        Assert.Equal({"500|synced"}, wt.ReadV2Tag(IO.Path.Combine(sFolder, "x.mp3")).LyricsS.ToArray)
     End Sub
 
 End Class
