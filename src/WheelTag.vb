@@ -126,6 +126,8 @@ Public Class WheelTag
         Dim errs As ID3MetaDataException()
         Dim warns As ID3MetaDataException()
 
+        ' Lyrics are not read here, so writing this Tag back leaves the file's lyrics as they are.
+        MyData.LyricsS = Nothing
         Try
             m_Tag.Read(sFile)
             errs = m_Tag.GetExceptions(ID3ExceptionLevels.ErrorExceptionsLevel)
@@ -160,9 +162,9 @@ Public Class WheelTag
             MyData.Year = m_Tag.Year
             MyData.Genre = m_Tag.Genre
             MyData.Bitrate = m_Tag.FirstMPEGFrameInfo.Bitrate.ToString
-            ' Minutes and seconds are padded to two digits and milliseconds are not. For example,
-            ' 3 min 5 s 42 ms gives "03:05:42".
-            MyData.Duration = Format(m_Tag.Duration.Minutes, "00") & ":" & Format(m_Tag.Duration.Seconds, "00") & ":" & m_Tag.Duration.Milliseconds.ToString
+            ' The minutes include the hours. Minutes and seconds are padded to two digits and
+            ' milliseconds to three. For example, 1 h 3 min 5 s 42 ms gives "63:05:042".
+            MyData.Duration = Format(Int(m_Tag.Duration.TotalMinutes), "00") & ":" & Format(m_Tag.Duration.Seconds, "00") & ":" & Format(m_Tag.Duration.Milliseconds, "000")
             ' Comments can carry NUL padding, which is trimmed from both ends.
             MyData.Comments = m_Tag.Comments.Trim(ChrW(0))
 
@@ -205,6 +207,7 @@ Public Class WheelTag
         Dim errs As ID3MetaDataException()
         Dim warns As ID3MetaDataException()
 
+        MyData.LyricsS = Nothing
         Try
             m_Tag.Read(sFile)
             errs = m_Tag.GetExceptions(ID3ExceptionLevels.ErrorExceptionsLevel)
@@ -387,9 +390,15 @@ Public Class WheelTag
             If sNewFilename <> IO.Path.GetFileNameWithoutExtension(sFile) Then
                 Try
                     ' The rename goes through a fixed name in the same folder. If a file with that
-                    ' name already exists there, the first step throws.
+                    ' name already exists there, the first step throws. If the second step throws,
+                    ' the file goes back to its old name.
                     FileIO.FileSystem.RenameFile(sFile, "WheelTag.mp3")
-                    FileIO.FileSystem.RenameFile(IO.Path.GetDirectoryName(sFile) & "\WheelTag.mp3", sNewFilename & ".mp3")
+                    Try
+                        FileIO.FileSystem.RenameFile(IO.Path.GetDirectoryName(sFile) & "\WheelTag.mp3", sNewFilename & ".mp3")
+                    Catch
+                        FileIO.FileSystem.RenameFile(IO.Path.GetDirectoryName(sFile) & "\WheelTag.mp3", IO.Path.GetFileName(sFile))
+                        Throw
+                    End Try
                     ' The extension is always written as lower-case ".mp3". sFile is reassigned
                     ' only when both renames succeed.
                     sFile = IO.Path.GetDirectoryName(sFile) & "\" & sNewFilename & ".mp3"
@@ -511,7 +520,8 @@ Public Class WheelTag
             Try
                 m_Tag.Write()
             Catch ex
-                Throw New Exception("Problem updating file: " & Path.GetFileName(sFile) & vbCrLf & vbCrLf & ex.Message)
+                ' The outer Catch adds the file name.
+                Throw
             Finally
                 sw.Stop()
             End Try
@@ -540,6 +550,7 @@ Public Class WheelTag
         If bReadFirst Then m_Tag.Read(sFile)
         m_Tag.Clear()
         m_Tag.Write()
+        Return True
 
     End Function
 

@@ -8,7 +8,7 @@ Public Class frmCDDB
         txtSearch.Text = txtSearch.Text.Replace(" ", "+")
         cmdUpdate.Enabled = False
         lblStatus.Text = "Searching the Gracenote website..."
-        WebBrowser.Url = New Uri("http://www.gracenote.com/music/search.html?q=" & txtSearch.Text & "+&f=artist&f=disc&x=20&y=16")
+        WebBrowser.Url = New Uri("http://www.gracenote.com/music/search.html?q=" & Uri.EscapeDataString(txtSearch.Text).Replace("%2B", "+") & "+&f=artist&f=disc&x=20&y=16")
 
     End Sub
 
@@ -33,10 +33,10 @@ Public Class frmCDDB
                 Dim iNum As Integer = -1
 
                 For i As Integer = LBound(sTitles) To UBound(sTitles)
-                    ' The header is searched for in the ten lines above the first track. Because
+                    ' The header is searched for in up to ten lines above the first track. Because
                     ' the walk goes upward, a match farther up overwrites a nearer one.
                     If sTitles(i).Trim.StartsWith("1.") Then
-                        For x As Integer = 1 To 10
+                        For x As Integer = 1 To Math.Min(10, i)
                             If InStr(sTitles(i - x), "Year:") > 0 Then
                                 sYear = sTitles(i - x).Substring(sTitles(i - x).IndexOf("Year:") + 5)
                             End If
@@ -50,8 +50,8 @@ Public Class frmCDDB
                         Next
 
                         ' This advances the outer index, so the outer loop carries on after the
-                        ' track block. The final line of the split is never read.
-                        Do While i < UBound(sTitles)
+                        ' track block.
+                        Do While i <= UBound(sTitles)
                             Try
                                 If sTitles(i).Trim.Length > 0 Then
                                     If Char.IsDigit(sTitles(i).Trim.Substring(0, 1)) And sTitles(i).IndexOf(".") > 0 Then
@@ -80,6 +80,7 @@ Public Class frmCDDB
                 Next
             End If
         Next
+        Cursor = Cursors.Default
     End Sub
 
 

@@ -32,6 +32,7 @@ Public Class frmLyrics
             ' text intact.
             Me.Close()
         Catch exSave As Exception
+            Me.Cursor = Cursors.Default
             MessageBox.Show(exSave.Message, "Error writing Lyrics", MessageBoxButtons.OK, MessageBoxIcon.Error)
         End Try
     End Sub

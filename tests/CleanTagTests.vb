@@ -60,6 +60,12 @@ Public Class CleanTagTests
         Assert.False(IO.File.Exists(sFile))
         Dim t As Tag = wt.ReadTag(sRenamed)
         Assert.Equal({"the band", "a song"}, {t.Artist, t.Title})
+
+        ' A second file whose cleaned name is now taken keeps its own name, and gets the cleaned tag.
+        Dim sSecond As String = NewMp3("my_song.mp3", IO.Path.GetDirectoryName(sFile))
+        Assert.Equal({"Error applying cleaned filename"}, MessageBoxCaptions(Sub() wt.WriteTag(sSecond, New Tag With {.Artist = "the_band", .Title = "", .Album = "", .Comments = ""})))
+        Assert.Equal("the band", wt.ReadTag(sSecond).Artist)
+        Assert.Equal("a song", wt.ReadTag(sRenamed).Title)
     End Sub
 
 End Class

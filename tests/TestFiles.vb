@@ -75,4 +75,26 @@ Friend Module TestFiles
         If failure IsNot Nothing Then Throw failure
     End Sub
 
+    ''' <summary>
+    ''' Runs act, closing each message box that it shows, and gives the boxes' captions.
+    ''' </summary>
+    Friend Function MessageBoxCaptions(ByVal act As Action) As String()
+        Dim captions As New List(Of String)
+        Dim timer As New Timer With {.Interval = 50}
+        AddHandler timer.Tick,
+            Sub()
+                For Each box As Form In Application.OpenForms.Cast(Of Form).Where(Function(f) f.Modal).ToArray
+                    captions.Add(box.Text)
+                    box.Close()
+                Next
+            End Sub
+        timer.Start()
+        Try
+            act()
+        Finally
+            timer.Dispose()
+        End Try
+        Return captions.ToArray
+    End Function
+
 End Module

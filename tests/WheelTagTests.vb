@@ -21,7 +21,7 @@ Public Class WheelTagTests
         Assert.Equal(1999S, t.Year.Value)
         Assert.Equal({"Y", "Y"}, {t.HasV1Tag, t.HasV2Tag})
         Assert.Equal("128", t.Bitrate)
-        Assert.Equal("00:01:43", t.Duration)
+        Assert.Equal("00:01:043", t.Duration)
     End Sub
 
     <Fact>
@@ -61,6 +61,9 @@ Public Class WheelTagTests
         lyrics.LyricsS.Add("2500|second")
 
         wt.WriteTag(sFile, lyrics)
+        ' Tags read without the lyrics, written back, leave the file's lyrics as they are.
+        wt.WriteTag(sFile, wt.ReadTag(sFile))
+        wt.WriteTag(sFile, wt.ReadV1Tag(sFile))
         Dim v2 As Tag = wt.ReadV2Tag(sFile)
 
         Assert.Equal("All the words", v2.LyricsUS)
