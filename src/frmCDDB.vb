@@ -206,7 +206,7 @@ Public Class frmCDDB
 
     End Sub
 
-    Private Sub frmFreeDB_Shown(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Shown
+    Private Sub frmCDDB_Shown(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Shown
         ' Opening the dialog runs a search with whatever text is already in the box.
         cmdSearch.PerformClick()
     End Sub

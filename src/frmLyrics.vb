@@ -45,7 +45,7 @@ Public Class frmLyrics
         txtLyrics.SelectionLength = 0
     End Sub
 
-    Private Sub grdSync_CellBeginEdit(ByVal sender As Object, _
+    Private Sub grdSync_EditingControlShowing(ByVal sender As Object, _
                                       ByVal e As System.Windows.Forms.DataGridViewEditingControlShowingEventArgs) _
                                       Handles grdSync.EditingControlShowing
 
