@@ -361,9 +361,7 @@ Public Class WheelTag
     ''' because every failure is thrown as an exception.
     ''' </summary>
     Public Function WriteTag(ByVal sFile As String, ByVal sNewTag As Tag) As Boolean
-        Dim ret As Boolean = True
         Dim ex As Exception
-        Dim sw As Stopwatch
         Dim m_NewFrame As ID3v23UnsynchedLyricsFrame
         Dim emp As ID3FrameCollection
         Dim nsFrame As ID3v23SynchronizedLyricsFrame
@@ -455,7 +453,7 @@ Public Class WheelTag
                     ' left unchanged.
                     byt = Convert.ToByte(GenreInfoCollection.IndexOfName(sNewTag.Genre))
 
-                    V1tag.Genre = CType(byt, Byte)
+                    V1tag.Genre = byt
                 Catch ex
                     'Likely not a valid genre so just ignore
                 End Try
@@ -514,16 +512,11 @@ Public Class WheelTag
                 V2tag.Frames.ReplaceFrames(nsLFrame, ID3v2FrameTypes.SynchronizedLyrics)
             End If
 
-            sw = New Stopwatch()
-
-            sw.Start()
             Try
                 m_Tag.Write()
             Catch ex
                 ' The outer Catch adds the file name.
                 Throw
-            Finally
-                sw.Stop()
             End Try
 
             'Slow things down a bit to prevent crashing
@@ -538,7 +531,7 @@ Public Class WheelTag
         End Try
 
 
-        Return ret
+        Return True
 
     End Function
 

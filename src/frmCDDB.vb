@@ -30,7 +30,6 @@ Public Class frmCDDB
                 Dim sYear As String = ""
                 Dim sArtist As String = ""
                 Dim sAlbum As String = ""
-                Dim iNum As Integer = -1
 
                 For i As Integer = LBound(sTitles) To UBound(sTitles)
                     ' The header is searched for in up to ten lines above the first track. Because
@@ -60,7 +59,7 @@ Public Class frmCDDB
                                         ' column and the text after it in the Album column. The
                                         ' title keeps its leading space and is trimmed when
                                         ' written.
-                                        grdCDDB.Rows.Add(sAlbum, sTitles(i).Substring(CStr(sTitles(i)).IndexOf(".") + 1), sTitles(i).Trim.Substring(0, CStr(sTitles(i)).IndexOf(".") - 1), sArtist, sYear)
+                                        grdCDDB.Rows.Add(sAlbum, sTitles(i).Substring(sTitles(i).IndexOf(".") + 1), sTitles(i).Trim.Substring(0, sTitles(i).IndexOf(".") - 1), sArtist, sYear)
                                     End If
                                 End If
                             Catch ex As Exception

@@ -61,7 +61,7 @@ Public Class frmLyrics
         ' only the time stamp column is restricted, the lyric column takes any text
         If grdSync.CurrentCell IsNot Nothing AndAlso grdSync.CurrentCell.OwningColumn Is colTimeStamp Then
             ' Control characters pass so Backspace still works.
-            If Not Char.IsDigit(e.KeyChar) And Not Char.IsControl(e.KeyChar) And Not CStr(e.KeyChar) = ":" Then
+            If Not Char.IsDigit(e.KeyChar) And Not Char.IsControl(e.KeyChar) And Not e.KeyChar = ":"c Then
                 e.Handled = True
             End If
         End If
