@@ -362,10 +362,10 @@ Public Class WheelTag
     ''' </summary>
     Public Function WriteTag(ByVal sFile As String, ByVal sNewTag As Tag) As Boolean
         Dim ex As Exception
-        Dim m_NewFrame As ID3v23UnsynchedLyricsFrame
-        Dim emp As ID3FrameCollection
-        Dim nsFrame As ID3v23SynchronizedLyricsFrame
-        Dim nsLFrame As ID3FrameCollection
+        Dim unsyncFrame As ID3v23UnsynchedLyricsFrame
+        Dim unsyncFrames As ID3FrameCollection
+        Dim syncFrame As ID3v23SynchronizedLyricsFrame
+        Dim syncFrames As ID3FrameCollection
         Dim kk As Integer
         Dim sLyric As String
         Dim nPos As Integer
@@ -483,19 +483,19 @@ Public Class WheelTag
             End If
 
             If Not IsNothing(sNewTag.LyricsUS) Then
-                m_NewFrame = New ID3v23UnsynchedLyricsFrame()
-                m_NewFrame.UnsynchedLyrics = sNewTag.LyricsUS
-                emp = New ID3FrameCollection(m_Tag.ID3v2Tag)
-                emp.Add(m_NewFrame)
+                unsyncFrame = New ID3v23UnsynchedLyricsFrame()
+                unsyncFrame.UnsynchedLyrics = sNewTag.LyricsUS
+                unsyncFrames = New ID3FrameCollection(m_Tag.ID3v2Tag)
+                unsyncFrames.Add(unsyncFrame)
                 ' All existing unsynchronised lyrics frames are replaced by this single frame.
-                V2tag.Frames.ReplaceFrames(emp, ID3v2FrameTypes.UnsynchronizedLyrics)
+                V2tag.Frames.ReplaceFrames(unsyncFrames, ID3v2FrameTypes.UnsynchronizedLyrics)
             End If
 
 
             If Not IsNothing(sNewTag.LyricsS) Then
 
-                nsFrame = New ID3v23SynchronizedLyricsFrame
-                nsLFrame = New ID3FrameCollection(m_Tag.ID3v2Tag)
+                syncFrame = New ID3v23SynchronizedLyricsFrame
+                syncFrames = New ID3FrameCollection(m_Tag.ID3v2Tag)
 
                 For kk = 0 To sNewTag.LyricsS.Count - 1
 
@@ -504,12 +504,12 @@ Public Class WheelTag
                     ' "|" characters.
                     nPos = CType(sNewTag.LyricsS(kk).ToString.Substring(0, sNewTag.LyricsS.Item(kk).ToString.IndexOf("|")), Integer)
                     sLyric = sNewTag.LyricsS(kk).ToString.Substring(sNewTag.LyricsS.Item(kk).ToString.IndexOf("|") + 1)
-                    nsFrame.SynchronizedLyrics.Add(sLyric, nPos)
+                    syncFrame.SynchronizedLyrics.Add(sLyric, nPos)
 
                 Next
-                nsLFrame.Add(nsFrame)
+                syncFrames.Add(syncFrame)
 
-                V2tag.Frames.ReplaceFrames(nsLFrame, ID3v2FrameTypes.SynchronizedLyrics)
+                V2tag.Frames.ReplaceFrames(syncFrames, ID3v2FrameTypes.SynchronizedLyrics)
             End If
 
             Try
@@ -598,8 +598,8 @@ Public Class WheelTag
 
         Dim sChar As Char
         Dim sChar2 As Char
-        Dim cont As Boolean
-        Dim i As Char
+        Dim bDone As Boolean
+        Dim sFirstChar As Char
 
         Try
 
@@ -649,13 +649,13 @@ Public Class WheelTag
                     ' "Song", but a title that starts with digits loses them, and a title with no
                     ' letters becomes empty.
                     If .Title.Length > 0 Then
-                        cont = False
-                        While cont = False AndAlso .Title.Length > 0
-                            i = .Title.Substring(0, 1)
-                            If Not Char.IsLetter(i) Then
+                        bDone = False
+                        While bDone = False AndAlso .Title.Length > 0
+                            sFirstChar = .Title.Substring(0, 1)
+                            If Not Char.IsLetter(sFirstChar) Then
                                 .Title = .Title.Substring(1)
                             Else
-                                cont = True
+                                bDone = True
                             End If
                         End While
 
@@ -716,17 +716,17 @@ Public Class WheelTag
     Private Function RemoveMultipleSpaces(ByVal sString As String) As String
         'Remove any multiple spaces from a string
 
-        Dim last_nonspace As Integer = -1
+        Dim last_space As Integer = -1
         Dim i As Integer
 
-        ' Walks backwards, and last_nonspace holds the index of the last space in the current run.
+        ' Walks backwards, and last_space holds the index of the last space in the current run.
         ' For "a   b", the run at 1 to 3 is met at i = 0, and Remove(1, 2) leaves "a b".
         For i = sString.Length - 1 To 0 Step -1
             If sString.Substring(i, 1) = " " Then
-                If last_nonspace = -1 Then last_nonspace = i
-            ElseIf last_nonspace > -1 Then
-                sString = sString.Remove(i + 1, last_nonspace - (i + 1))
-                last_nonspace = -1
+                If last_space = -1 Then last_space = i
+            ElseIf last_space > -1 Then
+                sString = sString.Remove(i + 1, last_space - (i + 1))
+                last_space = -1
             End If
         Next i
 
